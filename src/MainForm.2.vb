@@ -211,4 +211,190 @@ Partial Public Class MainForm
         End With
     End Sub
 
+    ''' <summary>
+    ''' A word is a run of letters, digits and apostrophes.
+    ''' </summary>
+    Private Const WordPattern As String = "[\p{L}\d']+"
+
+    Dim WordStemmer As New PorterStemmer
+    Dim WordLemmatizer As New LemmatizerPrebuiltCompact(LanguagePrebuilt.English)
+
+    ''' <summary>
+    ''' One dictionary of a run. Words is Nothing for "Vowels and Consonants", which counts letters.
+    ''' </summary>
+    Private Class CodingDictionary
+        Public Name As String
+        Public Categories() As String
+        Public Words As Dictionary(Of String, Double?())
+    End Class
+
+    Private Function LoadCodingDictionaries() As List(Of CodingDictionary)
+        Dim Codings As New List(Of CodingDictionary)
+        ' Unchecking "Use Custom Dictionary:", or a failed load, empties CustomDictionary.
+        If CustomDictionary <> "" Then Codings.Add(ReadDictionary(CustomDictionaryName.Replace("$NAME:", "").Trim, CustomDictionary))
+        For Each CodingOption As String In ContentCodingCheckedListBox.CheckedItems
+            If CodingOption = "Vowels and Consonants" Then
+                Codings.Add(New CodingDictionary With {.Name = CodingOption, .Categories = {"Vowels", "Consonants"}})
+            Else
+                Codings.Add(ReadDictionary(CodingOption, BuiltInDictionary(CodingOption)))
+            End If
+        Next
+        Return Codings
+    End Function
+
+    ''' <summary>
+    ''' The list is sorted, so each option's dictionary is found by the item's text.
+    ''' </summary>
+    Private Function BuiltInDictionary(CodingOption As String) As String
+        Select Case CodingOption
+            Case "Abstraction (Broad Method)" : Return My.Resources.WordNet_Concreteness
+            Case "Regressive Imagery System" : Return My.Resources.RID_edited
+            Case "Harvard General Inquirer" : Return My.Resources.GeneralInquirerDic
+            Case "Body Type System" : Return My.Resources.BodyType_edited
+            Case "English Prime System" : Return My.Resources.English_Prime
+            Case "Financial Sentiment System" : Return My.Resources.Financial_Sentiment_Dictionary
+            Case "Dolch Sight Words" : Return My.Resources.Dolch
+            Case "Onomatopoeia Words" : Return My.Resources.Onomatopoeia
+            Case "Whissell's Dictionary of Affect in Language" : Return My.Resources.WDAL
+            Case "Affective Norms for English Words (ANEW - All Subjects)" : Return My.Resources.ANEW_All
+            Case "Affective Norms for English Words (ANEW - Male Subjects)" : Return My.Resources.ANEW_M
+            Case "Affective Norms for English Words (ANEW - Female Subjects)" : Return My.Resources.ANEW_F
+            Case "Whirlall Words" : Return My.Resources.Whirlall_Words
+            Case "Lexicoder Sentiment Dictionary" : Return My.Resources.LSD2011_RIOTMod
+            Case "Common Nouns" : Return My.Resources.nounlist
+            Case "Analogy / Being" : Return My.Resources.Analogy_Being_Dictionary
+            Case "Toronto Word Pool Norms" : Return My.Resources.Toronto_Word_Norms
+            Case "Laver & Garry Policy Position System" : Return My.Resources.Laver_Garry_Dictionary_of_Policy_Position
+            Case "Opinion Lexicon" : Return My.Resources.Opinion_Lexicon
+            Case "Social Ties Dictionary" : Return My.Resources.Social_Ties_Dictionary
+            Case "DIC-LSA Norms" : Return My.Resources.DIC_LSA
+            Case "Gilhooly and Logie Word Norms" : Return My.Resources.GLNorms
+            Case "AFINN Lexicon" : Return My.Resources.AFINN
+            Case "LabMT Lexicon" : Return My.Resources.LabMT___readable
+            Case "PANAS-X Word List" : Return My.Resources.PANASX_RIOT
+            Case "Forest Value Dictionary" : Return My.Resources.Forest_Value_Dictionary
+            Case "Brysbaert et al. Concreteness Norms" : Return My.Resources.Brysbaert_Concreteness
+            Case "Value Lexicon" : Return My.Resources.Value_Lexicon
+            Case "Lexicoder Topic Dictionary" : Return My.Resources.Lexicoder_Topic_Dictionary___RIOT
+            Case "Agitation-Dejection Dictionary (English Translation)" : Return My.Resources.Agitation_Dejection_Dictionary
+            Case "Home Perceptions Dictionary" : Return My.Resources.Home_Perceptions_Dictionary
+            Case "Privacy Dictionary" : Return My.Resources.Privacy_Dictionary___RIOT
+            Case "Self-talk Dictionary" : Return My.Resources.Self_Talk_Dictionary
+            Case "Moral Foundations Dictionary" : Return My.Resources.Moral_Foundations_Dictionary
+            Case "Mindfulness Dictionary" : Return My.Resources.Mindfulness_Dictionary
+            Case "Aging Stereotypes Dictionary" : Return My.Resources.Age_Stereotypes_Dictionary
+            Case "Global Citizen Dictionary" : Return My.Resources.Global_Citizen_Dictionary
+        End Select
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The header runs to the line "%%%". The line after it holds a heading for the word column and
+    ''' then one category name each, tab-separated, and every further line a word and its value in
+    ''' each category. A blank value leaves the word out of that category.
+    ''' </summary>
+    Private Function ReadDictionary(Name As String, DictionaryText As String) As CodingDictionary
+        Dim Lines() As String = DictionaryText.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+        Dim HeadingRow As Integer = Array.FindIndex(Lines, Function(Line) Line.Trim = "%%%") + 1
+        Dim Coding As New CodingDictionary With {.Name = Name, .Words = New Dictionary(Of String, Double?())}
+        Coding.Categories = Lines(HeadingRow).TrimEnd.Split(CChar(vbTab)).Skip(1).ToArray
+        For Each Line In Lines.Skip(HeadingRow + 1)
+            Dim Fields() As String = Line.Split(CChar(vbTab))
+            If Fields(0).Trim = "" Then Continue For
+            Dim Values(Coding.Categories.Length - 1) As Double?
+            For Category = 1 To Math.Min(Values.Length, Fields.Length - 1)
+                If Fields(Category).Trim <> "" Then Values(Category - 1) = Double.Parse(Fields(Category), Globalization.CultureInfo.InvariantCulture)
+            Next
+            Coding.Words(ReduceWord(Fields(0).Trim.ToUpper)) = Values
+        Next
+        Return Coding
+    End Function
+
+    ''' <summary>
+    ''' Porter stemming and lemmatising reduce text and dictionary words alike, so that they match.
+    ''' </summary>
+    Private Function ReduceWord(Word As String) As String
+        If PorterStemmerCheckBox.Checked Then Return WordStemmer.StemWord(Word.ToLower).ToUpper
+        If LemmaGenCheckBox.Checked Then Return WordLemmatizer.Lemmatize(Word.ToLower).ToUpper
+        Return Word
+    End Function
+
+    Private Function SegmentText(FileText As String) As List(Of String)
+        Dim Words As MatchCollection = Regex.Matches(FileText, WordPattern)
+        Dim FirstWords As New List(Of Integer) From {0}
+        Dim Size As Integer
+        Select Case OutputOptions.TypeOfSegmentation
+            Case "RegexSplits"
+                Dim Pieces As List(Of String) = Regex.Split(FileText, OutputOptions.SegmentOptionString).Where(Function(Piece) Regex.IsMatch(Piece, WordPattern)).ToList
+                If Pieces.Count > 0 Then Return Pieces
+            Case "EqualNumSegments"
+                If Integer.TryParse(OutputOptions.SegmentOptionString, Size) AndAlso Size > 0 Then
+                    For Segment = 1 To Size - 1
+                        FirstWords.Add(CInt(CLng(Segment) * Words.Count \ Size))
+                    Next
+                End If
+            Case "DesiredSizeSegments"
+                If Integer.TryParse(OutputOptions.SegmentOptionString, Size) AndAlso Size > 0 Then
+                    For FirstWord = Size To Words.Count - 1 Step Size
+                        FirstWords.Add(FirstWord)
+                    Next
+                End If
+        End Select
+        ' Each cut falls at the start of a word, so a segment keeps the punctuation and line breaks
+        ' after its own words.
+        Dim Cuts As List(Of Integer) = FirstWords.Select(Function(FirstWord) If(FirstWord < Words.Count, Words(FirstWord).Index, FileText.Length)).ToList
+        Cuts(0) = 0
+        Cuts.Add(FileText.Length)
+        Return Enumerable.Range(0, FirstWords.Count).Select(Function(Segment) FileText.Substring(Cuts(Segment), Cuts(Segment + 1) - Cuts(Segment))).ToList
+    End Function
+
+    ''' <summary>
+    ''' The figures of one segment, in the order of the output file's columns.
+    ''' </summary>
+    Private Function SegmentScores(Segment As String, Codings As List(Of CodingDictionary)) As List(Of Double)
+        Dim Words As List(Of String) = Regex.Matches(Segment, WordPattern).Cast(Of Match).Select(Function(Word) Word.Value.ToUpper).ToList
+        Dim Scores As New List(Of Double)
+        If VariationIndicesCheckbox.Checked Then
+            Dim SentenceBreak As String = "[.!?]+"
+            If LinebreakNewSentenceBox.Checked Then SentenceBreak = If(IgnorePunctuationBox.Checked, "[\r\n]+", "[.!?\r\n]+")
+            Dim Sentences As Integer = Regex.Split(Segment, SentenceBreak).Count(Function(Piece) Regex.IsMatch(Piece, WordPattern))
+            Dim UniqueWords As Integer = Words.Distinct.Count
+            Scores.AddRange({Words.Count, UniqueWords, Ratio(UniqueWords, Words.Count), Ratio(Words.Sum(Function(Word) Word.Length), Words.Count), Sentences, Ratio(Words.Count, Sentences)})
+        End If
+        Dim ReducedWords As List(Of String) = Words.Select(AddressOf ReduceWord).ToList
+        For Each Coding In Codings
+            CurrentCodingScheme = Coding.Name
+            If Coding.Words Is Nothing Then
+                Dim Letters As String = New String(Segment.Where(AddressOf Char.IsLetter).ToArray).ToUpper
+                Dim Vowels As Integer = Letters.Count(Function(Letter) "AEIOU".IndexOf(Letter) >= 0)
+                Scores.AddRange({100 * Ratio(Vowels, Letters.Length), 100 * Ratio(Letters.Length - Vowels, Letters.Length)})
+                Continue For
+            End If
+            For Category = 0 To Coding.Categories.Length - 1
+                Dim Hits As Integer = 0
+                Dim Total As Double = 0
+                Dim Values() As Double? = Nothing
+                For Each Word In ReducedWords
+                    If Coding.Words.TryGetValue(Word, Values) AndAlso Values(Category).HasValue Then
+                        Hits += 1
+                        Total += Values(Category).Value
+                    End If
+                Next
+                Scores.AddRange({100 * Ratio(Hits, ReducedWords.Count), Ratio(Total, Hits)})
+            Next
+        Next
+        Return Scores
+    End Function
+
+    ''' <summary>
+    ''' A segment with no words gives 0 rather than a division error.
+    ''' </summary>
+    Private Function Ratio(Part As Double, Whole As Double) As Double
+        Return If(Whole = 0, 0, Part / Whole)
+    End Function
+
+    Private Function CsvText(Field As String) As String
+        Return """" & Field.Replace("""", """""") & """"
+    End Function
+
 End Class

@@ -15,6 +15,45 @@ Partial Public Class MainForm
         ContentCodingName.Text = "-- " & CurrentCodingScheme
     End Sub
 
+    'This is the text analysis itself, started by AnalyzeButton_Click. Each checked file is read and cut into segments, and each segment gets one line of figures in the output file.
+    Private Sub BG_Worker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BG_Worker.DoWork
+        Dim FileInformation As List(Of String) = CType(e.Argument, List(Of String))
+        Dim Delimiter As String = If(EuroFormatCheckbox.Checked, ";", ",")
+        Dim NumberFormat As New Globalization.NumberFormatInfo With {.NumberDecimalSeparator = If(EuroFormatCheckbox.Checked, ",", ".")}
+        Dim Codings As List(Of CodingDictionary) = LoadCodingDictionaries()
+
+        Dim Header As New List(Of String) From {"Filename", "Segment"}
+        If VariationIndicesCheckbox.Checked Then Header.AddRange({"Word Count", "Unique Words", "Type-Token Ratio", "Average Word Length", "Sentences", "Words per Sentence"})
+        For Each Coding In Codings
+            For Each Category In Coding.Categories
+                Header.Add(Coding.Name & ": " & Category & " (%)")
+                If Coding.Words IsNot Nothing Then Header.Add(Coding.Name & ": " & Category & " (Avg)")
+            Next
+        Next
+        If IncludeTextCheckbox.Checked Then Header.Add("Text")
+
+        Using Output As New StreamWriter(FilesGoHere & My.Application.Info.AssemblyName & " Output " & fileDateTime & ".csv")
+            Output.WriteLine(String.Join(Delimiter, Header.Select(AddressOf CsvText)))
+            For FileNumber = 0 To FileInformation.Count - 1
+                ' The display name and the full path, split on the line break between them.
+                Dim FileParts() As String = FileInformation(FileNumber).Split({vbCrLf}, StringSplitOptions.None)
+                If BG_Worker.CancellationPending Then e.Cancel = True : Return
+                CurrentFileBeingProcessed = FileParts(0)
+                BG_Worker.ReportProgress(FileNumber)
+                Dim Segments As List(Of String) = SegmentText(File.ReadAllText(FileParts(1), Encoding.Default))
+                For SegmentNumber = 0 To Segments.Count - 1
+                    If BG_Worker.CancellationPending Then e.Cancel = True : Return
+                    Dim Row As New List(Of String) From {CsvText(FileParts(0)), (SegmentNumber + 1).ToString}
+                    Row.AddRange(SegmentScores(Segments(SegmentNumber), Codings).Select(Function(Score) Score.ToString("0.####", NumberFormat)))
+                    If IncludeTextCheckbox.Checked Then Row.Add(CsvText(Segments(SegmentNumber)))
+                    Output.WriteLine(String.Join(Delimiter, Row))
+                    BG_Worker.ReportProgress(FileNumber)
+                Next
+            Next
+            BG_Worker.ReportProgress(FileInformation.Count)
+        End Using
+    End Sub
+
     'This function is run as the very final step of any text analysis. Its primary function is to notify the user of completion (or cancellation) and put the interface back into working order.
     Private Sub BG_Worker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BG_Worker.RunWorkerCompleted
         'Fill the progress bar and bring the application to the front before alerting the user on the task's last step
