@@ -224,6 +224,11 @@ Namespace My.Resources
                 Return ResourceManager.GetString("RID_edited", resourceCulture)
             End Get
         End Property
+        Friend ReadOnly Property Self_Talk_Dictionary() As String
+            Get
+                Return ResourceManager.GetString("Self_Talk_Dictionary", resourceCulture)
+            End Get
+        End Property
         Friend ReadOnly Property Social_Ties_Dictionary() As String
             Get
                 Return ResourceManager.GetString("Social_Ties_Dictionary", resourceCulture)
