@@ -66,11 +66,11 @@ Partial Public Class MainForm
         If e.Cancelled = True Then
             Me.Text = My.Application.Info.AssemblyName.ToString & "... Cancelled!"
             Call MsgBox("Text analysis cancelled!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Put on the brakes!")
-            Me.CancellationButton.Text = "Cancel"
         Else
             Me.Text = "RIOT Scan... Complete!"
             Call MsgBox("Text analysis is complete!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "What a workout!")
         End If
+        Me.CancellationButton.Text = "Cancel"
 
         'Properly readjust the various interface objects as necessary
         Call ReenableAllStuff()
@@ -217,41 +217,41 @@ Partial Public Class MainForm
                 Try
                     ' Encoding.Default is the system ANSI code page, so non-ASCII entries depend
                     ' on the machine's regional settings.
-                    Dim r As New StreamReader(PickCustomDictionaryDialog.FileName.ToString, System.Text.Encoding.Default)
-                    ' The whole file is upper-cased, so header keys such as $NAME: match in any
-                    ' letter case. CR and LF are trimmed only at both ends, so a leading blank
-                    ' line makes StartsWith("$NAME:") fail.
-                    CustomDictionary = r.ReadToEnd.ToUpper.Trim(vbCrLf.ToCharArray)
-                    ' All three markers must be present or the file is rejected. $NAME: must begin
-                    ' the text, while $AUTHOR: and %%% may appear anywhere at this stage.
-                    If CustomDictionary.StartsWith("$NAME:") = False Or CustomDictionary.Contains("$AUTHOR:") = False Or CustomDictionary.Contains("%%%") = False Then
-                        Throw New ApplicationException("Exception Occured")
-                    Else
-                        ' ReadToEnd has already filled the reader's buffer, so it must be
-                        ' discarded along with the seek. Otherwise ReadLine would keep reading
-                        ' from the old buffer position and not from the start of the file.
-                        r.DiscardBufferedData()
-                        r.BaseStream.Seek(0, SeekOrigin.Begin)
-                        CustomDictionaryName = r.ReadLine.ToUpper.Trim
-                        If CustomDictionaryName.Contains("$NAME:") = False Then
+                    Using r As New StreamReader(PickCustomDictionaryDialog.FileName.ToString, System.Text.Encoding.Default)
+                        ' The whole file is upper-cased, so header keys such as $NAME: match in any
+                        ' letter case. CR and LF are trimmed only at both ends, so a leading blank
+                        ' line makes StartsWith("$NAME:") fail.
+                        CustomDictionary = r.ReadToEnd.ToUpper.Trim(vbCrLf.ToCharArray)
+                        ' All three markers must be present or the file is rejected. $NAME: must begin
+                        ' the text, while $AUTHOR: and %%% may appear anywhere at this stage.
+                        If CustomDictionary.StartsWith("$NAME:") = False Or CustomDictionary.Contains("$AUTHOR:") = False Or CustomDictionary.Contains("%%%") = False Then
                             Throw New ApplicationException("Exception Occured")
                         Else
-                            ' The line-by-line pass is stricter: $AUTHOR: must be on the second
-                            ' line, so a file that passed the whole-text check can still be
-                            ' rejected here.
-                            CustomDictionaryAuthor = r.ReadLine.ToUpper
-
-                            If CustomDictionaryAuthor.Contains("$AUTHOR:") = False Then
+                            ' ReadToEnd has already filled the reader's buffer, so it must be
+                            ' discarded along with the seek. Otherwise ReadLine would keep reading
+                            ' from the old buffer position and not from the start of the file.
+                            r.DiscardBufferedData()
+                            r.BaseStream.Seek(0, SeekOrigin.Begin)
+                            CustomDictionaryName = r.ReadLine.ToUpper.Trim
+                            If CustomDictionaryName.Contains("$NAME:") = False Then
                                 Throw New ApplicationException("Exception Occured")
                             Else
-                                CustomDictionaryAuthor = CustomDictionaryAuthor.Replace("$AUTHOR:", "").Trim
+                                ' The line-by-line pass is stricter: $AUTHOR: must be on the second
+                                ' line, so a file that passed the whole-text check can still be
+                                ' rejected here.
+                                CustomDictionaryAuthor = r.ReadLine.ToUpper
 
-                                'We're still reading the Max Cats for no reason, but it doesn't doesn't do anything...
-                                If CustomDictionary.Contains("$MAXCATS:") Then CustomDictionaryWidth = r.ReadLine.ToUpper : Call MsgBox("You no longer need a $MAXCATS: statement in your" & vbCrLf & "custom dictionary file. This will not cause any problems," & vbCrLf & "but RIOT Scan now automatically detects this property.") : CustomDictionaryWidth = CustomDictionaryWidth.Replace("$MAXCATS:", "").Trim
+                                If CustomDictionaryAuthor.Contains("$AUTHOR:") = False Then
+                                    Throw New ApplicationException("Exception Occured")
+                                Else
+                                    CustomDictionaryAuthor = CustomDictionaryAuthor.Replace("$AUTHOR:", "").Trim
+
+                                    'We're still reading the Max Cats for no reason, but it doesn't doesn't do anything...
+                                    If CustomDictionary.Contains("$MAXCATS:") Then CustomDictionaryWidth = r.ReadLine.ToUpper : Call MsgBox("You no longer need a $MAXCATS: statement in your" & vbCrLf & "custom dictionary file. This will not cause any problems," & vbCrLf & "but RIOT Scan now automatically detects this property.") : CustomDictionaryWidth = CustomDictionaryWidth.Replace("$MAXCATS:", "").Trim
+                                End If
                             End If
                         End If
-                    End If
-                    r.Dispose()
+                    End Using
                     CustomDictionaryLabel.Text = CustomDictionaryName.Replace("$NAME:", "").Trim
                     Call MsgBox("Successfully Loaded " & PickCustomDictionaryDialog.SafeFileName.ToString)
                 Catch ex As Exception
