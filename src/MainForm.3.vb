@@ -66,6 +66,8 @@ Partial Public Class MainForm
         If e.Cancelled = True Then
             Me.Text = My.Application.Info.AssemblyName.ToString & "... Cancelled!"
             Call MsgBox("Text analysis cancelled!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Put on the brakes!")
+        ElseIf e.Error IsNot Nothing Then
+            Call MsgBox("Text analysis failed!" & vbCrLf & e.Error.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Something went wrong")
         Else
             Me.Text = "RIOT Scan... Complete!"
             Call MsgBox("Text analysis is complete!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "What a workout!")

@@ -14,19 +14,28 @@ Public Class AnalysisTests
             Form.InputFolderBrowser.SelectedPath = Folder
             AcceptingDialogs(Sub()
                                  Form.SelectFiles.PerformClick()
-                                 Form.AnalyzeButton.PerformClick()
-                                 ' The form comes back once the message that the run is complete is answered.
-                                 Dim Deadline As Date = Date.Now.AddSeconds(30)
-                                 Do Until Form.AnalyzeButton.Enabled OrElse Date.Now > Deadline
-                                     Application.DoEvents()
-                                     Threading.Thread.Sleep(10)
-                                 Loop
+                                 AnalyzeUntilDone(Form)
                              End Sub)
         End Using
         Dim Lines() As String = File.ReadAllLines(Directory.GetFiles(Folder, "*.csv").Single)
         Assert.Equal({"""Filename"",""Segment"",""Word Count"",""Unique Words"",""Type-Token Ratio"",""Average Word Length"",""Sentences"",""Words per Sentence""",
                       """a.txt"",1,6,5,0.8333,3,2,3",
                       """b.txt"",1,2,2,1,5,1,2"}, Lines.Take(1).Concat(Lines.Skip(1).OrderBy(Function(Line) Line)))
+    End Sub
+
+    <Fact>
+    Public Sub RunThatFailsIsNotReportedAsComplete()
+        Dim Folder As String = NewFolder()
+        File.WriteAllText(Path.Combine(Folder, "a.txt"), "Some words")
+        Using Form As New MainForm
+            Form.Show()
+            Form.InputFolderBrowser.SelectedPath = Folder
+            AcceptingDialogs(Sub() Form.SelectFiles.PerformClick())
+            File.Delete(Path.Combine(Folder, "a.txt"))
+            AcceptingDialogs(Sub() AnalyzeUntilDone(Form))
+            Assert.Contains("Something went wrong", AnsweredDialogs)
+            Assert.DoesNotContain("What a workout!", AnsweredDialogs)
+        End Using
     End Sub
 
     <Theory>

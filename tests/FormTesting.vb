@@ -11,15 +11,39 @@ Friend Module FormTesting
     Public LastWork As DoWorkEventArgs
 
     ''' <summary>
+    ''' The titles of the dialogs that the last AcceptingDialogs call answered.
+    ''' </summary>
+    Public AnsweredDialogs As New List(Of String)
+
+    ''' <summary>
     ''' Runs Action while a timer on the same thread answers each modal dialog it opens, message
     ''' boxes and folder browsers alike, with the dialog's accept button.
     ''' </summary>
     Public Sub AcceptingDialogs(Action As Action)
+        AnsweredDialogs.Clear()
         Using Answerer As New Timer With {.Interval = 200}
-            AddHandler Answerer.Tick, Sub() Application.OpenForms.OfType(Of Form).Where(Function(Dialog) Dialog.Modal).ToList.ForEach(Sub(Dialog) Dialog.AcceptButton.PerformClick())
+            AddHandler Answerer.Tick, Sub() Application.OpenForms.OfType(Of Form).Where(Function(Dialog) Dialog.Modal).ToList.ForEach(AddressOf Answer)
             Answerer.Start()
             Action()
         End Using
+    End Sub
+
+    Private Sub Answer(Dialog As Form)
+        AnsweredDialogs.Add(Dialog.Text)
+        Dialog.AcceptButton.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks Analyze and waits until the form comes back, which it does once the message that ends
+    ''' the run is answered.
+    ''' </summary>
+    Public Sub AnalyzeUntilDone(Form As MainForm)
+        Form.AnalyzeButton.PerformClick()
+        Dim Deadline As Date = Date.Now.AddSeconds(30)
+        Do Until Form.AnalyzeButton.Enabled OrElse Date.Now > Deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
     End Sub
 
     Public Function NewFolder() As String
