@@ -20,7 +20,7 @@ Partial Public Class MainForm
         End Set
     End Property
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = My.Application.Info.AssemblyName.ToString
         PopulateContentCodingCheckedListBox()
     End Sub

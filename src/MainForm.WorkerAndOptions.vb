@@ -87,7 +87,7 @@ Partial Public Class MainForm
     ''' IgnorePunctuationBox can only stay checked while line breaks start new sentences. It is
     ''' cleared before being disabled so no hidden checked state reaches a run.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles LinebreakNewSentenceBox.CheckedChanged
+    Private Sub LinebreakNewSentenceBox_CheckedChanged(sender As Object, e As EventArgs) Handles LinebreakNewSentenceBox.CheckedChanged
         If LinebreakNewSentenceBox.Checked = True Then
             IgnorePunctuationBox.Enabled = True
         Else
@@ -111,7 +111,7 @@ Partial Public Class MainForm
     ''' Lemmatizing and Porter stemming are mutually exclusive. The other box is unchecked before it
     ''' is disabled, so it cannot stay checked while greyed out.
     ''' </summary>
-    Private Sub LemmasGenCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles LemmaGenCheckBox.CheckedChanged
+    Private Sub LemmaGenCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles LemmaGenCheckBox.CheckedChanged
         If LemmaGenCheckBox.Checked = True Then
             PorterStemmerCheckBox.Checked = False
             PorterStemmerCheckBox.Enabled = False
@@ -277,7 +277,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles CheckUncheckAllContentCoding.Click
+    Private Sub CheckUncheckAllContentCoding_Click(sender As Object, e As EventArgs) Handles CheckUncheckAllContentCoding.Click
         Dim SelectAllp As Boolean
         If ContentCodingCheckedListBox.CheckedItems.Count = 0 Then
             SelectAllp = True
@@ -290,7 +290,7 @@ Partial Public Class MainForm
         Next
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles SegmentationButton.Click
+    Private Sub SegmentationButton_Click(sender As Object, e As EventArgs) Handles SegmentationButton.Click
         ' This opens modally, so this handler waits until the segmentation form is closed.
         Call SegmentOptionForm.ShowDialog()
     End Sub

@@ -31,7 +31,7 @@ Public Class SegmentOptionForm
     ''When form closes, save settings to output options
     ''and perform verification of appropriate settings.
     ''If verification fails, cancel close
-    Private Sub OutputOptionsForm_Close(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub SegmentOptionForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim re As Regex
         Dim exc As Exception
         ' This runs on every close, from the OK button or the window's close box. Only the active
@@ -61,7 +61,7 @@ Public Class SegmentOptionForm
         End Select
     End Sub
 
-    Private Sub RoundingTextBox_KeyPress_Percentage(sender As Object, e As KeyPressEventArgs) Handles DesiredSizeTextbox.KeyPress, EqualSizeTextbox.KeyPress
+    Private Sub SizeTextbox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DesiredSizeTextbox.KeyPress, EqualSizeTextbox.KeyPress
         Dim numbers As String
         numbers = "0123456789"
         ' Chr(8) is backspace, allowed so digits can be deleted. Any other non-digit keystroke is
