@@ -21,7 +21,7 @@ Partial Public Class MainForm
     End Property
 
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Text = My.Application.Info.AssemblyName.ToString
+        Me.Text = My.Application.Info.AssemblyName
         PopulateContentCodingCheckedListBox()
     End Sub
 
@@ -31,10 +31,10 @@ Partial Public Class MainForm
         DisableAllStuff()
         ' The version shown is the assembly name with the "RIOT Scan v" prefix removed. If the
         ' name lacks that prefix, the whole name is shown.
-        MsgBox(My.Application.Info.AssemblyName.ToString + vbNewLine + vbNewLine +
+        MsgBox(My.Application.Info.AssemblyName + vbNewLine + vbNewLine +
                "Citation information:" + vbNewLine + vbNewLine +
                "Doe, J. (2016). RIOT Scan: Recursive Inspection of Text Scanner " +
-               "(Version " + My.Application.Info.AssemblyName.ToString.Replace("RIOT Scan v", "") +
+               "(Version " + My.Application.Info.AssemblyName.Replace("RIOT Scan v", "") +
                ") [Software]. Available from http://riot.example" + vbNewLine +
                vbNewLine +
                "Select the directory containing the .txt files that" + vbNewLine +
@@ -55,7 +55,7 @@ Partial Public Class MainForm
         ' Find the folder the user wants to open/read .txt files from. Deliberately calling it
         'FolderBrowserDialog instead of OpenFileDialog so that the user isn't confused.
         If InputFolderBrowser.ShowDialog = DialogResult.OK Then
-            Me.Text = My.Application.Info.AssemblyName.ToString + "...  indexing files..."
+            Me.Text = My.Application.Info.AssemblyName + "...  indexing files..."
             FilesAreInHere = InputFolderBrowser.SelectedPath
 
             ' Enumerates .txt files in selected directory:
@@ -72,7 +72,7 @@ Partial Public Class MainForm
                 FilesToInvestigateCheckedListBox.SetItemChecked(i, True)
             Next
 
-            Me.Text = My.Application.Info.AssemblyName.ToString
+            Me.Text = My.Application.Info.AssemblyName
             ' Files are listed by name only. Full paths are rebuilt from FilesAreInHere when
             ' analysis starts.
             If FilesToInvestigateCheckedListBox.Items.Count <> 0 Then
@@ -119,7 +119,7 @@ Partial Public Class MainForm
             ' handed to the worker.
             ProgressBar1.Maximum = FilesToInvestigateCheckedListBox.CheckedItems.Count
 
-            Me.Text = My.Application.Info.AssemblyName.ToString + "...  gathering file information..."
+            Me.Text = My.Application.Info.AssemblyName + "...  gathering file information..."
 
             Dim FileInformation As New List(Of String) 'name and location of each checked file
 
@@ -160,7 +160,7 @@ Partial Public Class MainForm
             ' InvalidOperationException if the worker is still busy with an earlier run.
             BG_Worker.RunWorkerAsync(FileInformation)
 
-            Me.Text = My.Application.Info.AssemblyName.ToString + "...  Processing Text..."
+            Me.Text = My.Application.Info.AssemblyName + "...  Processing Text..."
 
         End If
 

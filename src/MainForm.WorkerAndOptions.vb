@@ -64,7 +64,7 @@ Partial Public Class MainForm
         ' e.Cancelled is true only if the DoWork handler marks the run cancelled. CancelAsync by
         ' itself only requests it.
         If e.Cancelled = True Then
-            Me.Text = My.Application.Info.AssemblyName.ToString & "... Cancelled!"
+            Me.Text = My.Application.Info.AssemblyName & "... Cancelled!"
             Call MsgBox("Text analysis cancelled!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Put on the brakes!")
         ElseIf e.Error IsNot Nothing Then
             Call MsgBox("Text analysis failed!" & vbCrLf & e.Error.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Something went wrong")
@@ -77,7 +77,7 @@ Partial Public Class MainForm
         'Properly readjust the various interface objects as necessary
         Call ReenableAllStuff()
         ProgressBar1.Value = ProgressBar1.Minimum
-        Me.Text = My.Application.Info.AssemblyName.ToString
+        Me.Text = My.Application.Info.AssemblyName
         StatusStripFilenameLabel.Text = "   Waiting to process text..."
         ContentCodingName.Text = Nothing
 
@@ -102,7 +102,7 @@ Partial Public Class MainForm
         ' WorkerSupportsCancellation is True. Disabling the button below makes the request go out
         ' only once per run.
         BG_Worker.CancelAsync()
-        Me.Text = My.Application.Info.AssemblyName.ToString & "... cancelling..."
+        Me.Text = My.Application.Info.AssemblyName & "... cancelling..."
         CancellationButton.Text = "Cancelling..."
         CancellationButton.Enabled = False
     End Sub
@@ -219,7 +219,7 @@ Partial Public Class MainForm
                 Try
                     ' Encoding.Default is the system ANSI code page, so non-ASCII entries depend
                     ' on the machine's regional settings.
-                    Using r As New StreamReader(PickCustomDictionaryDialog.FileName.ToString, System.Text.Encoding.Default)
+                    Using r As New StreamReader(PickCustomDictionaryDialog.FileName, System.Text.Encoding.Default)
                         ' The whole file is upper-cased, so header keys such as $NAME: match in any
                         ' letter case. CR and LF are trimmed only at both ends, so a leading blank
                         ' line makes StartsWith("$NAME:") fail.
@@ -255,14 +255,14 @@ Partial Public Class MainForm
                         End If
                     End Using
                     CustomDictionaryLabel.Text = CustomDictionaryName.Replace("$NAME:", "").Trim
-                    Call MsgBox("Successfully Loaded " & PickCustomDictionaryDialog.SafeFileName.ToString)
+                    Call MsgBox("Successfully Loaded " & PickCustomDictionaryDialog.SafeFileName)
                 Catch ex As Exception
                     ' Unchecking here fires this handler again through CheckedChanged, so the Else
                     ' branch runs: the label goes back to "None..." and CustomDictionary is
                     ' cleared. A failed load therefore never leaves a partly read dictionary
                     ' behind.
                     CustomCodingCheckbox.Checked = False
-                    Call MsgBox(PickCustomDictionaryDialog.SafeFileName.ToString & vbCrLf & "does not appear to be valid as a RIOT Scan dictionary.", MsgBoxStyle.Critical) 'I don't really like this... but it's easy to implement.
+                    Call MsgBox(PickCustomDictionaryDialog.SafeFileName & vbCrLf & "does not appear to be valid as a RIOT Scan dictionary.", MsgBoxStyle.Critical) 'I don't really like this... but it's easy to implement.
                 End Try
             Else
                 CustomDictionaryLabel.Text = "None..."
