@@ -10,21 +10,17 @@ Public Class SegmentOptionForm
         Select Case OutputOptions.TypeOfSegmentation
             Case "None"
                 Me.NoSegmentButton.Select()
-                Exit Select
             Case "EqualNumSegments"
                 Me.EqualSizeSegmentButton.Select()
                 ' SegmentOptionString holds the value for the saved type only, so it is loaded
                 ' into that type's textbox alone.
                 Me.EqualSizeTextbox.Text = OutputOptions.SegmentOptionString
-                Exit Select
             Case "DesiredSizeSegments"
                 Me.SegmentSizeButton.Select()
                 Me.DesiredSizeTextbox.Text = OutputOptions.SegmentOptionString
-                Exit Select
             Case "RegexSplits"
                 Me.SegmentRegexButton.Select()
                 Me.RegexTextbox.Text = OutputOptions.SegmentOptionString
-                Exit Select
         End Select
     End Sub
 
@@ -33,40 +29,35 @@ Public Class SegmentOptionForm
     ''If verification fails, cancel close
     Private Sub SegmentOptionForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim re As Regex
-        Dim exc As Exception
         ' This runs on every close, from the OK button or the window's close box. Only the active
         ' type's textbox is saved, and edits in the others are dropped.
         Select Case OutputOptions.TypeOfSegmentation
             Case "None"
                 OutputOptions.SegmentOptionString = "0"
-                Exit Select
             Case "EqualNumSegments"
                 OutputOptions.SegmentOptionString = Me.EqualSizeTextbox.Text
-                Exit Select
             Case "DesiredSizeSegments"
                 OutputOptions.SegmentOptionString = Me.DesiredSizeTextbox.Text
-                Exit Select
             Case "RegexSplits"
                 Try
                     ' The Regex is built only to check the pattern. A bad pattern throws before
                     ' the string is stored, so the previous pattern is kept.
                     re = New Regex(Me.RegexTextbox.Text)
                     OutputOptions.SegmentOptionString = Me.RegexTextbox.Text
-                Catch exc
+                Catch
                     MsgBox("Invalid regular expression!")
                     ' Cancelling keeps the dialog open until the pattern parses.
                     e.Cancel = True
                 End Try
-                Exit Select
         End Select
     End Sub
 
     Private Sub SizeTextbox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DesiredSizeTextbox.KeyPress, EqualSizeTextbox.KeyPress
         Dim numbers As String
         numbers = "0123456789"
-        ' Chr(8) is backspace, allowed so digits can be deleted. Any other non-digit keystroke is
-        ' swallowed.
-        If numbers.IndexOf(e.KeyChar) = -1 AndAlso e.KeyChar <> Chr(8) Then
+        ' ChrW(Keys.Back) is backspace, allowed so digits can be deleted. Any other non-digit
+        ' keystroke is swallowed.
+        If numbers.IndexOf(e.KeyChar) = -1 AndAlso e.KeyChar <> ChrW(Keys.Back) Then
             e.Handled = True
         End If
     End Sub
