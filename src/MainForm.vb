@@ -10,8 +10,8 @@ Partial Public Class MainForm
     Private FilesAreInHere As String = ""
     Private FilesGoHere As String = ""
     ''' <summary>
-    ''' Fixed once, when the form is built, so a session left open past midnight keeps the earlier
-    ''' date; the yyyy-MM-dd pattern makes these dates sort correctly as text.
+    ''' Taken again by AnalyzeButton_Click before each run, so the output file carries the day of
+    ''' its run; the yyyy-MM-dd pattern makes these dates sort correctly as text.
     ''' </summary>
     Dim fileDateTime As String = DateTime.Now.ToString("yyyy-MM-dd")
     ''' <summary>
